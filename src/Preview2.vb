@@ -6,6 +6,6 @@ Public Class Preview2
     End Sub
 
     Private Sub Preview2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-
+        Histogram1.OutputPins.Connect(Histogram.InputPins)
     End Sub
 End Class

@@ -304,6 +304,8 @@ Namespace Mitov.PlotLab
         Public Property Tag As Integer
         Public Property XAxisIndex As Integer
         Public Property YAxisIndex As Integer
+        ' The values that arrived on the channel's input pin.
+        Public Property Data As Double()
     End Class
 
     Public Class Scope
@@ -328,12 +330,57 @@ Namespace Mitov.PlotLab
 
         Public Sub New(ByVal container As IContainer)
             container.Add(Me)
+            DoubleBuffered = True
+            ResizeRedraw = True
         End Sub
 
         Public Sub BeginInit() Implements ISupportInitialize.BeginInit
         End Sub
 
+        ' One input pin a channel, in the order of Channels: what arrives becomes the channel's data.
         Public Sub EndInit() Implements ISupportInitialize.EndInit
+            InputPins.Clear()
+            For Each channel In Channels
+                Dim target = channel
+                InputPins.Add(New OpenWire.Proxy.SinkPin() With {.Owner = Sub(data)
+                                                                              target.Data = DirectCast(data, Double())
+                                                                              Invalidate()
+                                                                          End Sub})
+            Next
+        End Sub
+
+        ' Paints the title, the axes' labels and each channel's data as a line in its colour,
+        ' X across the samples and Y from 0 to the largest value of all channels.
+        Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
+            MyBase.OnPaint(e)
+            Dim top = Title.Font.Size + 8
+            Dim bottom = XAxis.AxisLabel.Font.Size + 8
+            Dim left = YAxis.AxisLabel.Font.Size + 8
+            Dim area = New Rectangle(left, top, Width - left - 8, Height - top - bottom)
+            Using format As New StringFormat() With {.Alignment = StringAlignment.Center, .LineAlignment = StringAlignment.Center}
+                DrawLabel(e.Graphics, Title, New Rectangle(0, 0, Width, top), format)
+                DrawLabel(e.Graphics, XAxis.AxisLabel, New Rectangle(left, area.Bottom, area.Width, bottom), format)
+                e.Graphics.TranslateTransform(left / 2.0F, top + area.Height / 2.0F)
+                e.Graphics.RotateTransform(-90)
+                DrawLabel(e.Graphics, YAxis.AxisLabel, New Rectangle(-area.Height \ 2, -left \ 2, area.Height, left), format)
+                e.Graphics.ResetTransform()
+            End Using
+            Dim drawn = Channels.Where(Function(channel) channel.Data IsNot Nothing AndAlso channel.Data.Length > 1).ToList()
+            Dim largest = drawn.Select(Function(channel) channel.Data.Max()).DefaultIfEmpty(0).Max()
+            If largest <= 0 Then largest = 1
+            For Each channel In drawn
+                Dim last = channel.Data.Length - 1
+                Dim points = channel.Data.Select(Function(value, i) New PointF(area.Left + CSng(i * area.Width / last), area.Bottom - CSng(value * area.Height / largest))).ToArray()
+                Using pen As New Pen(channel.Color)
+                    e.Graphics.DrawLines(pen, points)
+                End Using
+            Next
+        End Sub
+
+        Private Shared Sub DrawLabel(ByVal graphics As Graphics, ByVal label As DisplayLabel, ByVal bounds As Rectangle, ByVal format As StringFormat)
+            Using font = label.Font.ToFont(), brush As New SolidBrush(label.Font.Color)
+                graphics.DrawString(label.Text, font, brush, bounds, format)
+            End Using
         End Sub
     End Class
 

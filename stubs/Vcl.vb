@@ -68,6 +68,11 @@ Namespace Vcl
             Me.Size = size
             Me.Styles = styles
         End Sub
+
+        ' The font to draw with; Size is taken in pixels.
+        Friend Function ToFont() As Font
+            Return New Font(Name, Size, CType(Styles.Value, FontStyle), GraphicsUnit.Pixel)
+        End Function
     End Class
 
 End Namespace
